@@ -40,5 +40,14 @@ Public Module Resources
             resourceCulture = value
         End Set
     End Property
+
+    '<summary>
+    '  Looks up a resource of type Object.
+    '</summary>
+    Public ReadOnly Property amg() As Object
+        Get
+            Return ResourceManager.GetObject("amg", resourceCulture)
+        End Get
+    End Property
 End Module
 End Namespace

@@ -17,6 +17,32 @@ Partial Class LanguageDialog
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container()
+        LanguageTabs = New TabControl With {.Location = New Point(8, 8), .Size = New Size(384, 220)}
+        InstalledTab = New TabPage("Installed")
+        LanguageList = New LanguageListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .MultiSelect = False}
+        LanguageColumn = New ColumnHeader With {.Text = "Language", .Width = 130}
+        CodeColumn = New ColumnHeader With {.Text = "Code"}
+        AuthorColumn = New ColumnHeader With {.Text = "Author", .Width = 110}
+        VersionColumn = New ColumnHeader With {.Text = "Version"}
+        ContextMenu = New ContextMenuStrip(components)
+        DefaultMenuItem = New ToolStripMenuItem("Default (English)")
+        InfoLabel = New Label With {.Location = New Point(8, 234), .Size = New Size(384, 20), .AutoEllipsis = True}
+        OkButton = New Button With {.Text = "OK", .Location = New Point(236, 262)}
+        CancelButton = New Button With {.Text = "Cancel", .Location = New Point(317, 262)}
+
+        LanguageList.Columns.AddRange({LanguageColumn, CodeColumn, AuthorColumn, VersionColumn})
+        ContextMenu.Items.Add(DefaultMenuItem)
+        LanguageList.ContextMenuStrip = ContextMenu
+        InstalledTab.Controls.Add(LanguageList)
+        LanguageTabs.TabPages.Add(InstalledTab)
+        Controls.AddRange({LanguageTabs, InfoLabel, OkButton, CancelButton})
+        FormBorderStyle = FormBorderStyle.FixedDialog
+        ClientSize = New Size(400, 295)
+        Text = "Language"
+    End Sub
+
     Friend WithEvents LanguageTabs As System.Windows.Forms.TabControl
     Friend WithEvents InstalledTab As System.Windows.Forms.TabPage
     Friend WithEvents OkButton As System.Windows.Forms.Button

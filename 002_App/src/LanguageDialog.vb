@@ -26,8 +26,44 @@ Public NotInheritable Class LanguageDialog
         AddHandler ContextMenu.Opening, AddressOf UpdateDialogState
         AddHandler DefaultMenuItem.Click, AddressOf DefaultMenuItem_Click
         AddHandler LanguageList.SelectedIndexChanged, AddressOf LanguageList_SelectedIndexChanged
-        AddHandler LanguageList.MouseUp, AddressOf CloseDialog
         AddHandler LanguageList.MouseClick, AddressOf UpdateDialogState
         AddHandler LanguageList.DoubleClick, AddressOf LanguageList_DoubleClick
+    End Sub
+
+    ''' <summary>Fills the list when it is empty, then enables OK for a selected language and Default for a chosen one.</summary>
+    Private Sub UpdateDialogState(ByVal sender As Object, ByVal e As EventArgs)
+        If LanguageList.Items.Count = 0 Then
+            For Each folder As String In {dirCC.FullName, sUserDatDir}
+                If Not Directory.Exists(folder) Then Continue For
+                For Each file As String In Directory.GetFiles(folder)
+                    LanguageList.Items.Add(New ListViewItem({u.amr(file, "Language", ""), u.amr(file, "Code", ""), u.amr(file, "Author", ""), u.amr(file, "Version", "")}))
+                    arrSource.Add(file)
+                Next
+            Next
+        End If
+        OkButton.Enabled = LanguageList.SelectedIndices.Count > 0
+        DefaultMenuItem.Enabled = u.amr(StringTable.eg(1203), sLang, Nothing) IsNot Nothing
+    End Sub
+
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        u.amw(StringTable.eg(1203), sLang, arrSource(LanguageList.SelectedIndices(0)))
+        Close()
+    End Sub
+
+    Private Sub CloseDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Close()
+    End Sub
+
+    Private Sub DefaultMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        u.amw(StringTable.eg(1203), sLang, Nothing)
+    End Sub
+
+    Private Sub LanguageList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = If(LanguageList.SelectedIndices.Count > 0, CStr(arrSource(LanguageList.SelectedIndices(0))), "")
+        UpdateDialogState(sender, e)
+    End Sub
+
+    Private Sub LanguageList_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+        OkButton.PerformClick()
     End Sub
 End Class

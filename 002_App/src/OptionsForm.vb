@@ -274,4 +274,664 @@ Public NotInheritable Class OptionsForm
         AddHandler BackOkButton.Click, AddressOf BackOkButton_Click
     End Sub
 
+    Private ReadOnly panelHelp As String() = {
+        "Update: update checks and the update address.",
+        "Backup: when, where and how long backups are kept.",
+        "Design: colours, font and what is shown.",
+        "Input: how new entries are added.",
+        "Misc: window, DNS and browser; lock the hosts file.",
+        "User lists: your own host lists for the editor.",
+        "Whitelist: hosts never blocked, one a line."}
+
+    Private Function Setting(ByVal key As String, ByVal def As String) As String
+        Return u.amr(settingsFile, key, def)
+    End Function
+
+    Private Sub Save(ByVal key As String, ByVal value As String)
+        u.amw(settingsFile, key, value)
+    End Sub
+
+    Private Sub SaveCheck(ByVal box As Object)
+        Save(box.Name, box.Checked)
+    End Sub
+
+    Private Function Menus() As ToolStripMenuItem()
+        Return {UpdateMenuItem, BackupSaveMenuItem, mnuDesign, InputMenuItem, MiscMenuItem, mnuUserList, WhitelistMenuItem}
+    End Function
+
+    Private Function Panels() As Panel()
+        Return {UpdatePanel, BackupPanel, DesignPanel, InputPanel, MiscPanel, UserListsPanel, WhitelistPanel}
+    End Function
+
+    Private Sub ShowPanel(ByVal item As ToolStripMenuItem)
+        For Each panel As Panel In Panels()
+            panel.Visible = panel Is Panels()(Array.IndexOf(Menus(), item))
+        Next
+        CaptionLabel.Text = item.Text
+    End Sub
+
+    Private Sub OptionsForm_Load(ByVal sender As Object, ByVal e As EventArgs)
+        installedFonts = New Drawing.Text.InstalledFontCollection()
+        FontComboBox.Items.AddRange(installedFonts.Families.Select(Function(family) family.Name).ToArray())
+        If File.Exists("whitelist") Then WhitelistRichTextBox.Text = File.ReadAllText("whitelist")
+        LoadOptions()
+        ShowPanel(UpdateMenuItem)
+    End Sub
+
+    Private Sub LoadOptions()
+        For Each field As Reflection.PropertyInfo In GetType(OptionsForm).GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If field.PropertyType Is GetType(CheckBox) Then
+                Dim box As CheckBox = field.GetValue(Me)
+                box.Name = field.Name
+                box.Checked = CBool(Setting(field.Name, "False"))
+            End If
+        Next
+        tbUpdateAddy.Text = Setting("Address", "")
+        BackupLocationTextBox.Text = Setting("Backups", "")
+        BackupDaysTextBox.Text = Setting("Days", "7")
+        FontSizeComboBox.SelectedItem = Setting("Size", "10")
+        FontComboBox.SelectedItem = Setting("Font", Font.Name)
+        Dim standard As String() = dialogColours.Split(","c)
+        SetColour(CcLabel, "Comment", Setting("Comment", standard(0)))
+        SetColour(lblFC, "Fore", Setting("Fore", standard(1)))
+        SetColour(BcLabel, "Back", Setting("Back", standard(2)))
+        FillUserList()
+        LpcLabel.Text = u.amr(u.amr(settingsFile, StringTable.eg(1504), Nothing), "Language", "English")
+    End Sub
+
+    Private Sub OptionsForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        If WhitelistSaveButton.Enabled Then WhitelistSaveButton_Click(sender, e)
+    End Sub
+
+    Private Sub SelectButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Using dialog As New LanguageDialog()
+            dialog.ShowDialog(Me)
+        End Using
+        LpcLabel.Text = u.amr(u.amr(settingsFile, StringTable.eg(1504), Nothing), "Language", "English")
+    End Sub
+
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Close()
+    End Sub
+
+    Private Sub DefaultButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        File.Delete(settingsFile)
+        LoadOptions()
+    End Sub
+
+    Private Sub ExportMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If fbd1.ShowDialog(Me) = DialogResult.OK Then File.Copy(settingsFile, Path.Combine(fbd1.SelectedPath, settingsFile), True)
+    End Sub
+
+    Private Sub ImportMenu_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If UserListsOpenDialog.ShowDialog(Me) = DialogResult.OK Then File.Copy(UserListsOpenDialog.FileName, settingsFile, True)
+        LoadOptions()
+    End Sub
+
+    Private Sub UpdateMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+    End Sub
+
+    Private Sub BackupSaveMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+    End Sub
+
+    Private Sub mnuDesign_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+        ShowPreview()
+    End Sub
+
+    Private Sub InputMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+    End Sub
+
+    Private Sub MiscMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+    End Sub
+
+    Private Sub mnuUserList_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+    End Sub
+
+    Private Sub WhitelistMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ShowPanel(sender)
+    End Sub
+
+    Private Sub MenuItem_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = panelHelp(Array.IndexOf(Menus(), sender))
+    End Sub
+
+    Private Sub HelpPictureBox_Click(ByVal sender As Object, ByVal e As EventArgs)
+        MessageBox.Show(Me, panelHelp(Array.FindIndex(Panels(), Function(panel) panel.Visible)), CaptionLabel.Text)
+    End Sub
+
+    Private Sub Control_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = ""
+    End Sub
+
+    Private Sub Panel_MouseMove(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = ""
+    End Sub
+
+    Private Sub InfoLabel_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        TipLabel.Visible = InfoLabel.Text = ""
+    End Sub
+
+    Private Sub link_LinkClicked(ByVal sender As Object, ByVal e As EventArgs)
+        Process.Start(Setting("Address", ""))
+    End Sub
+
+    Private Sub tbUpdateAddy_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SetAddressButton.Enabled = tbUpdateAddy.Text <> "" AndAlso tbUpdateAddy.Text <> Setting("Address", "")
+    End Sub
+
+    Private Sub SetAddressButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Save("Address", tbUpdateAddy.Text)
+        SetAddressButton.Enabled = False
+    End Sub
+
+    Private Sub XtButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        tbUpdateAddy.Text = Setting("Address", "")
+    End Sub
+
+    Private Sub BackupLocationButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If fbd1.ShowDialog(Me) = DialogResult.OK Then BackupLocationTextBox.Text = fbd1.SelectedPath
+    End Sub
+
+    Private Sub BackupDaysTextBox_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        BackOkButton.Enabled = BackupDaysTextBox.Text <> "" AndAlso BackupDaysTextBox.Text.All(Function(c) Char.IsDigit(c))
+    End Sub
+
+    Private Sub BackupDaysTextBox_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then BackOkButton.PerformClick()
+    End Sub
+
+    Private Sub BackOkButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Save("Backups", BackupLocationTextBox.Text)
+        Save("Days", BackupDaysTextBox.Text)
+    End Sub
+
+    Private Sub SetColour(ByVal swatch As Label, ByVal key As String, ByVal colour As String)
+        swatch.BackColor = ColorTranslator.FromHtml(colour)
+        Save(key, colour)
+        ShowPreview()
+    End Sub
+
+    Private Sub PickColour(ByVal swatch As Label, ByVal key As String)
+        cdBck.Color = swatch.BackColor
+        If cdBck.ShowDialog(Me) = DialogResult.OK Then SetColour(swatch, key, ColorTranslator.ToHtml(cdBck.Color))
+    End Sub
+
+    Private Sub ShowPreview()
+        With PreviewRichTextBox
+            .Font = New Font(FontComboBox.Text, CSng(FontSizeComboBox.SelectedItem))
+            .ForeColor = lblFC.BackColor
+            .BackColor = BcLabel.BackColor
+            .Text = "# Comment" & vbLf & "127.0.0.1 localhost"
+            .Select(0, 9)
+            .SelectionColor = CcLabel.BackColor
+        End With
+    End Sub
+
+    Private Sub CcButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        PickColour(CcLabel, "Comment")
+    End Sub
+
+    Private Sub FcButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        PickColour(lblFC, "Fore")
+    End Sub
+
+    Private Sub BcButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        PickColour(BcLabel, "Back")
+    End Sub
+
+    Private Sub ScButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim standard As String() = dialogColours.Split(","c)
+        SetColour(CcLabel, "Comment", standard(0))
+        SetColour(lblFC, "Fore", standard(1))
+        SetColour(BcLabel, "Back", standard(2))
+    End Sub
+
+    Private Sub QccComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
+        Save("Comment", QccComboBox.SelectedItem)
+    End Sub
+
+    Private Sub QccComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        CcLabel.BackColor = Color.FromName(QccComboBox.SelectedItem)
+        ShowPreview()
+    End Sub
+
+    Private Sub FontComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Save("Font", FontComboBox.SelectedItem)
+        ShowPreview()
+    End Sub
+
+    Private Sub FontSizeComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Save("Size", FontSizeComboBox.SelectedItem)
+        ShowPreview()
+    End Sub
+
+    Private Sub Auto127CheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+        If Auto127CheckBox.Checked Then cbAuto0.Checked = False
+    End Sub
+
+    Private Sub cbAuto0_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+        If cbAuto0.Checked Then Auto127CheckBox.Checked = False
+    End Sub
+
+    Private Sub OptionCheckBox_MouseDown(ByVal sender As Object, ByVal e As EventArgs)
+        stateSet = OptionCheckBox.Checked
+    End Sub
+
+    Private Sub btnLCK_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim hosts As String = DirectCast(Owner, hostBrowser).HostsFile
+        File.SetAttributes(hosts, File.GetAttributes(hosts) Or FileAttributes.ReadOnly)
+    End Sub
+
+    Private Sub btnKK_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If File.Exists(settingsFile) Then Clipboard.SetText(File.ReadAllText(settingsFile))
+    End Sub
+
+    Private Sub FillUserList()
+        UserListLocationTextBox.Text = Setting("Lists", StartupFolder)
+        UserListBox.Items.Clear()
+        If Directory.Exists(UserListLocationTextBox.Text) Then UserListBox.Items.AddRange(Directory.GetFiles(UserListLocationTextBox.Text).Select(Function(file) Path.GetFileName(file)).ToArray())
+    End Sub
+
+    Private Function SelectedList() As String
+        Return Path.Combine(UserListLocationTextBox.Text, UserListBox.SelectedItem)
+    End Function
+
+    Private Sub AddLines(ByVal box As TextBoxBase, ByVal lines As String)
+        If box.TextLength > 0 AndAlso Not box.Text.EndsWith(vbLf) Then box.AppendText(vbLf)
+        box.AppendText(lines)
+    End Sub
+
+    Private Sub UserListLocationButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If fbd1.ShowDialog(Me) = DialogResult.OK Then Save("Lists", fbd1.SelectedPath)
+        FillUserList()
+    End Sub
+
+    Private Sub OpenButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If UserListBox.SelectedIndex >= 0 Then AddLines(DirectCast(Owner, hostBrowser).Editor, File.ReadAllText(SelectedList()))
+    End Sub
+
+    Private Sub DeleteSelectedButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If UserListBox.SelectedIndex >= 0 Then File.Delete(SelectedList())
+        FillUserList()
+    End Sub
+
+    Private Sub DirectoryButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Process.Start(UserListLocationTextBox.Text)
+    End Sub
+
+    Private Sub ImportButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If UserListsOpenDialog.ShowDialog(Me) = DialogResult.OK Then File.Copy(UserListsOpenDialog.FileName, Path.Combine(UserListLocationTextBox.Text, Path.GetFileName(UserListsOpenDialog.FileName)), True)
+        FillUserList()
+    End Sub
+
+    Private Sub WhitelistRichTextBox_KeyUp(ByVal sender As Object, ByVal e As EventArgs)
+        WhitelistSaveButton.Enabled = True
+    End Sub
+
+    Private Sub WhitelistSaveButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        File.WriteAllText("whitelist", WhitelistRichTextBox.Text)
+        WhitelistSaveButton.Enabled = False
+    End Sub
+
+    Private Sub TextBox_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If e.Button <> MouseButtons.Right Then Return
+        WhitelistContextMenu.Tag = sender
+        WhitelistContextMenu.Show(sender, e.Location)
+    End Sub
+
+    Private Sub WhitelistCopyMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        WhitelistContextMenu.Tag.Copy()
+    End Sub
+
+    Private Sub wlPaste_Click(ByVal sender As Object, ByVal e As EventArgs)
+        WhitelistContextMenu.Tag.Paste()
+    End Sub
+
+    Private Sub AcButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If tbAC.Text = "" Then Return
+        AddLines(WhitelistRichTextBox, tbAC.Text & vbLf)
+        WhitelistSaveButton.Enabled = True
+    End Sub
+
+    Private Sub tbAC_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        e.SuppressKeyPress = e.KeyCode = Keys.Enter
+        If e.SuppressKeyPress Then AcButton_Click(sender, e)
+    End Sub
+
+    Private Sub UpdateMsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub ReminderCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub BackupStartupCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub BackupOnSaveCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub BackupShowSavedCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub BackupReplaceCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub DnsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub MaxCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub ZoomCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub ReadOnlyCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub OptionCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub JumpToCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub LargeFontCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub SortCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub cbOwnBrowser_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub EnableDnsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub InfoPanelCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub UrlCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub IconsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub cbCopy_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub AutoMenuCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub SearchMessageCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub AutoBlockCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub WarnDisabledCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub cbPrompt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub AutoSaveCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub DeUpdateCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub cbHostsDE_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub cbVPN_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub DeUpdate2CheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub HostsDe2CheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub CsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub KeysCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveCheck(sender)
+    End Sub
+
+    Private Sub UpdateMsCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Look for updates at every start."
+    End Sub
+
+    Private Sub ReminderCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Remind me to update the hosts list."
+    End Sub
+
+    Private Sub DeUpdateCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Also update the DE list."
+    End Sub
+
+    Private Sub cbHostsDE_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Use the DE hosts list."
+    End Sub
+
+    Private Sub cbVPN_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Tell the program you use a VPN."
+    End Sub
+
+    Private Sub XtButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Put the saved address back."
+    End Sub
+
+    Private Sub BackupStartupCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Back up the hosts file at start."
+    End Sub
+
+    Private Sub BackupOnSaveCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Back up the hosts file on each save."
+    End Sub
+
+    Private Sub BackupShowSavedCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Say when a backup was made."
+    End Sub
+
+    Private Sub BackupReplaceCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Replace the last backup."
+    End Sub
+
+    Private Sub CcButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Pick the comment colour."
+    End Sub
+
+    Private Sub FcButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Pick the text colour."
+    End Sub
+
+    Private Sub BcButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Pick the background colour."
+    End Sub
+
+    Private Sub ScButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Restore the standard colours."
+    End Sub
+
+    Private Sub FontComboBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "The editor's font."
+    End Sub
+
+    Private Sub FontSizeComboBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "The editor's font size."
+    End Sub
+
+    Private Sub LargeFontCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Use a large font."
+    End Sub
+
+    Private Sub IconsCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Show icons in menus."
+    End Sub
+
+    Private Sub InfoPanelCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Show the info panel."
+    End Sub
+
+    Private Sub UrlCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Show web addresses as links."
+    End Sub
+
+    Private Sub Auto127CheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "New entries get 127.0.0.1."
+    End Sub
+
+    Private Sub cbAuto0_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "New entries get 0.0.0.0."
+    End Sub
+
+    Private Sub DnsCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Look up a host when adding it."
+    End Sub
+
+    Private Sub JumpToCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Jump to a new entry."
+    End Sub
+
+    Private Sub SortCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Keep the entries sorted."
+    End Sub
+
+    Private Sub cbCopy_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Copy new entries to the clipboard."
+    End Sub
+
+    Private Sub AutoMenuCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Open the add menu by itself."
+    End Sub
+
+    Private Sub SearchMessageCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Say when a search finds nothing."
+    End Sub
+
+    Private Sub AutoBlockCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Block new entries at once."
+    End Sub
+
+    Private Sub KeysCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Use keyboard shortcuts."
+    End Sub
+
+    Private Sub CsCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Match case when searching."
+    End Sub
+
+    Private Sub WarnDisabledCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Warn about disabled entries."
+    End Sub
+
+    Private Sub cbPrompt_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Ask before entries are changed."
+    End Sub
+
+    Private Sub AutoSaveCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Save the hosts file by itself."
+    End Sub
+
+    Private Sub MaxCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Start maximized."
+    End Sub
+
+    Private Sub ZoomCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Allow zooming the editor."
+    End Sub
+
+    Private Sub ReadOnlyCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Open the hosts file read-only."
+    End Sub
+
+    Private Sub EnableDnsCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Allow DNS look-ups."
+    End Sub
+
+    Private Sub cbOwnBrowser_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Open links in the own browser."
+    End Sub
+
+    Private Sub OptionCheckBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Switch this option on or off."
+    End Sub
+
+    Private Sub btnLCK_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Make the hosts file read-only."
+    End Sub
+
+    Private Sub btnKK_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Copy all stored options."
+    End Sub
+
+    Private Sub UserListBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Double-click a list to add it."
+    End Sub
+
+    Private Sub OpenButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Add the list to the editor."
+    End Sub
+
+    Private Sub DeleteSelectedButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Delete the selected list."
+    End Sub
+
+    Private Sub WhitelistRichTextBox_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Hosts never blocked, one a line."
+    End Sub
+
+    Private Sub AcButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Add the host to the whitelist."
+    End Sub
+
+    Private Sub DefaultButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Set all options to their defaults."
+    End Sub
+
+    Private Sub HelpPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+        InfoLabel.Text = "Click for help on this page."
+    End Sub
+
 End Class

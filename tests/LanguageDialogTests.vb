@@ -25,6 +25,9 @@ Public Class LanguageDialogTests
             dialog = New LanguageDialog()
             dialog.Show()
             dialog.LanguageList.Items(second).Selected = True
+            ' A click on the list chooses, it does not close.
+            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.LanguageList, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+            Assert.False(dialog.IsDisposed)
             Assert.Equal(files(1), dialog.InfoLabel.Text)
             dialog.OkButton.PerformClick()
             Assert.True(dialog.IsDisposed)

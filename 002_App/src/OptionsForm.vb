@@ -27,7 +27,7 @@ Public NotInheritable Class OptionsForm
     Private firstIndex As Integer = 0
     Private secondIndex As Integer = 0
     Private flagSet As Boolean = False
-    Private ReadOnly settingsFile As String = StringTable.eg(1203)
+    Private Shared ReadOnly settingsFile As String = StringTable.eg(1203)
     ''' <summary>
     ''' This is read once when the form is created. Later changes to the defaults are not seen by
     ''' this instance.
@@ -39,9 +39,7 @@ Public NotInheritable Class OptionsForm
 
     ''' <summary>
     ''' InitializeComponent has to run first, because until then the control fields are Nothing and
-    ''' AddHandler on them throws NullReferenceException. AddHandler does not check for duplicates,
-    ''' so each extra AddHandler of the same event and method makes that method run once more per
-    ''' event.
+    ''' AddHandler on them throws NullReferenceException.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
@@ -69,7 +67,6 @@ Public NotInheritable Class OptionsForm
         AddHandler UpdateMsCheckBox.MouseHover, AddressOf UpdateMsCheckBox_MouseHover
         AddHandler UpdateMsCheckBox.CheckedChanged, AddressOf UpdateMsCheckBox_CheckedChanged
         AddHandler UpdateMsCheckBox.MouseLeave, AddressOf Control_MouseLeave
-        AddHandler UpdateMsCheckBox.MouseLeave, AddressOf Control_MouseLeave
         AddHandler tbUpdateAddy.TextChanged, AddressOf tbUpdateAddy_TextChanged
         AddHandler ReminderCheckBox.MouseHover, AddressOf ReminderCheckBox_MouseHover
         AddHandler ReminderCheckBox.CheckedChanged, AddressOf ReminderCheckBox_CheckedChanged
@@ -95,7 +92,6 @@ Public NotInheritable Class OptionsForm
         AddHandler BcButton.Click, AddressOf BcButton_Click
         AddHandler BcButton.MouseLeave, AddressOf Control_MouseLeave
         AddHandler ScButton.Click, AddressOf ScButton_Click
-        AddHandler ScButton.MouseLeave, AddressOf Control_MouseLeave
         AddHandler ScButton.MouseLeave, AddressOf Control_MouseLeave
         AddHandler ScButton.MouseHover, AddressOf ScButton_MouseHover
         ' Clicking these labels runs the same handler as the matching button. Those handlers

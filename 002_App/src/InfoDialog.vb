@@ -26,8 +26,8 @@ Public NotInheritable Class InfoDialog
         sName = hosts.Name
         sDir = hosts.DirectoryName
         Dim lines As String() = File.ReadAllLines(hosts.FullName)
-        sSubs = String.Join(vbCrLf, lines.Select(Function(l) l.Trim()).Where(Function(l) l <> "" AndAlso Not l.StartsWith("#")))
-        Dim entries As String() = sSubs.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        Dim entries As String() = lines.Select(Function(l) l.Trim()).Where(Function(l) l <> "" AndAlso Not l.StartsWith("#")).ToArray()
+        sSubs = String.Join(vbCrLf, entries)
         Dim blocked As Integer = entries.Count(Function(l) {"0.0.0.0", "127.0.0.1"}.Contains(l.Split()(0)))
         ValueLabel1.Text = sDir
         InfoToolTip.SetToolTip(ValueLabel1, Path.Combine(sDir, sName))

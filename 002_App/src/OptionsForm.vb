@@ -300,8 +300,9 @@ Public NotInheritable Class OptionsForm
     End Function
 
     Private Sub ShowPanel(ByVal item As ToolStripMenuItem)
+        Dim shown As Panel = Panels()(Array.IndexOf(Menus(), item))
         For Each panel As Panel In Panels()
-            panel.Visible = panel Is Panels()(Array.IndexOf(Menus(), item))
+            panel.Visible = panel Is shown
         Next
         CaptionLabel.Text = item.Text
     End Sub
@@ -332,7 +333,7 @@ Public NotInheritable Class OptionsForm
         SetColour(lblFC, "Fore", Setting("Fore", standard(1)))
         SetColour(BcLabel, "Back", Setting("Back", standard(2)))
         FillUserList()
-        LpcLabel.Text = u.amr(u.amr(settingsFile, StringTable.eg(1504), Nothing), "Language", "English")
+        LpcLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
     End Sub
 
     Private Sub OptionsForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
@@ -343,7 +344,7 @@ Public NotInheritable Class OptionsForm
         Using dialog As New LanguageDialog()
             dialog.ShowDialog(Me)
         End Using
-        LpcLabel.Text = u.amr(u.amr(settingsFile, StringTable.eg(1504), Nothing), "Language", "English")
+        LpcLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)

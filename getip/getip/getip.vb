@@ -13,29 +13,21 @@ Public Class getip
         Select Case i
 
             Case 1
-                Dim txt As String = HostsCK.en.read("gipBackupError") & "." & ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("gipReason") & ":"
-                Return txt
+                Return HostsCK.en.read("gipBackupError") & "." & ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("gipReason") & ":"
             Case 2
-                Dim txt As String = HostsCK.en.read("gipSuccess")
-                Return txt
+                Return HostsCK.en.read("gipSuccess")
             Case 3
-                Dim txt As String = " " & HostsCK.en.read("gipUDRemind")
-                Return txt
+                Return " " & HostsCK.en.read("gipUDRemind")
             Case 4
-                Dim txt As String = HostsCK.en.read("InfoBackupExists1") & "." & ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("InfoBackupExists2") & ": "
-                Return txt
+                Return HostsCK.en.read("InfoBackupExists1") & "." & ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("InfoBackupExists2") & ": "
             Case 5
-                Dim txt As String = ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("InfoBackupExists3") & "?"
-                Return txt
+                Return ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("InfoBackupExists3") & "?"
             Case 6
-                Dim txt As String = HostsCK.en.read("gipSave")
-                Return txt
+                Return HostsCK.en.read("gipSave")
             Case 7
-                Dim txt As String = HostsCK.en.read("gipFontInfo")
-                Return txt
+                Return HostsCK.en.read("gipFontInfo")
             Case 8
-                Dim txt As String = HostsCK.en.read("gipCookieInfo")
-                Return txt
+                Return HostsCK.en.read("gipCookieInfo")
             Case Else
                 Return Nothing
         End Select
@@ -43,10 +35,9 @@ Public Class getip
     End Function
 
     '''<summary>getIP (host to IP) function</summary> 
-    Public Shared Sub host2ip(ByVal tb As String, ByVal result As RichTextBox, ByRef btn As Button, _
+    Public Shared Sub host2ip(ByVal host As String, ByVal result As RichTextBox, ByRef btn As Button, _
                              ByRef btnAdd As Button)
 
-        Dim host As String = tb
         result.Clear()
         ' Cleared before the lookup so allow() and block() return an empty string after a failed
         ' lookup.
@@ -68,7 +59,7 @@ Public Class getip
                 ' Loopback and unspecified addresses mean a hosts file already maps this name, so
                 ' no allow or block entry is offered.
                 If addy(i).ToString() = "127.0.0.1" Or addy(i).ToString() = "0.0.0.0" Then
-                    result.Text = """" & tb & """ " & (HostsCK.en.read("gipIsBlocked") & ControlChars.CrLf & ControlChars.CrLf & _
+                    result.Text = """" & host & """ " & (HostsCK.en.read("gipIsBlocked") & ControlChars.CrLf & ControlChars.CrLf & _
                                 HostsCK.en.read("gipIPError"))
                     btn.Enabled = True
                     HostState.LastEntry = Nothing
@@ -76,13 +67,13 @@ Public Class getip
                     result.Text = HostsCK.en.read("PingIP") & " " & host & ": " & addy(i).ToString() & _
                                   ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("gipEntryWB") & _
                                   ":" & ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("ToAllow") & _
-                                  ":" & ControlChars.CrLf & addy(i).ToString() & " " & tb _
+                                  ":" & ControlChars.CrLf & addy(i).ToString() & " " & host _
                                   & ControlChars.CrLf & ControlChars.CrLf & HostsCK.en.read("ToBlock") & _
-                                  ":" & ControlChars.CrLf & "0.0.0.0" & " " & tb
+                                  ":" & ControlChars.CrLf & "0.0.0.0" & " " & host
 
-                    HostState.LastEntry = addy(i).ToString() & " " & tb
-                    HostState.AllowEntry = addy(i).ToString() & " " & tb
-                    HostState.BlockEntry = "0.0.0.0" & " " & tb
+                    HostState.LastEntry = addy(i).ToString() & " " & host
+                    HostState.AllowEntry = addy(i).ToString() & " " & host
+                    HostState.BlockEntry = "0.0.0.0" & " " & host
                     btn.Enabled = True
                     btnAdd.Visible = True
                 End If
@@ -114,14 +105,12 @@ Public Class getip
 
     ''' <summary>allow function</summary> 
     Public Shared Function allow() As String
-        Dim ckAllow As String = HostState.AllowEntry
-        Return ckAllow
+        Return HostState.AllowEntry
     End Function
 
     ''' <summary>block function</summary>
     Public Shared Function block() As String
-        Dim ckBlock As String = HostState.BlockEntry
-        Return ckBlock
+        Return HostState.BlockEntry
     End Function
 
 

@@ -59,7 +59,7 @@ Public NotInheritable Class LanguageDialog
     End Sub
 
     Private Sub LanguageList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
-        InfoLabel.Text = If(LanguageList.SelectedIndices.Count > 0, CStr(arrSource(LanguageList.SelectedIndices(0))), "")
+        InfoLabel.Text = If(LanguageList.SelectedIndices.Count > 0, arrSource(LanguageList.SelectedIndices(0)), "")
         UpdateDialogState(sender, e)
     End Sub
 

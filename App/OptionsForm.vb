@@ -11,7 +11,7 @@ Public NotInheritable Class OptionsForm
     ''' Instance initializers run in declaration order before the constructor body. These settings
     ''' are therefore read once per form, before InitializeComponent creates any control.
     ''' </summary>
-    Public ReadOnly ConfigPath As String = u.amr(StringTable.eg(1203), StringTable.eg(20477), StringTable.eg(3801))
+    Public ReadOnly ConfigPath As String = u.amr(settingsFile, StringTable.eg(20477), StringTable.eg(3801))
     ''' <summary>
     ''' Being Shared, this is computed once for the whole application on first use of the class.
     ''' String.Concat puts no separator between the startup path and the table entry.
@@ -21,7 +21,7 @@ Public NotInheritable Class OptionsForm
     ''' CInt throws InvalidCastException when the stored text is not a number, which aborts creating
     ''' the form. Fractional text is rounded to even, so 2.5 becomes 2.
     ''' </summary>
-    Public ReadOnly ConfigVersion As Integer = CInt(u.amr(StringTable.eg(1203), StringTable.eg(20486), StringTable.eg(12800)))
+    Public ReadOnly ConfigVersion As Integer = CInt(u.amr(settingsFile, StringTable.eg(20486), StringTable.eg(12800)))
     Private storedValue As String = u.amr(settingsFile, StringTable.eg(20527), StringTable.eg(510))
     Private installedFonts As Drawing.Text.InstalledFontCollection
     Private firstIndex As Integer = 0

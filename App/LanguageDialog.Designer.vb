@@ -26,18 +26,18 @@ Partial Class LanguageDialog
         CodeColumn = New ColumnHeader With {.Text = "Code"}
         AuthorColumn = New ColumnHeader With {.Text = "Author", .Width = 110}
         VersionColumn = New ColumnHeader With {.Text = "Version"}
-        ContextMenu = New ContextMenuStrip(components)
+        LanguageContextMenu = New ContextMenuStrip(components)
         DefaultMenuItem = New ToolStripMenuItem("Default (English)")
         InfoLabel = New Label With {.Location = New Point(8, 234), .Size = New Size(384, 20), .AutoEllipsis = True}
         OkButton = New Button With {.Text = "OK", .Location = New Point(236, 262)}
-        CancelButton = New Button With {.Text = "Cancel", .Location = New Point(317, 262)}
+        CancelDialogButton = New Button With {.Text = "Cancel", .Location = New Point(317, 262)}
 
         LanguageList.Columns.AddRange({LanguageColumn, CodeColumn, AuthorColumn, VersionColumn})
-        ContextMenu.Items.Add(DefaultMenuItem)
-        LanguageList.ContextMenuStrip = ContextMenu
+        LanguageContextMenu.Items.Add(DefaultMenuItem)
+        LanguageList.ContextMenuStrip = LanguageContextMenu
         InstalledTab.Controls.Add(LanguageList)
         LanguageTabs.TabPages.Add(InstalledTab)
-        Controls.AddRange({LanguageTabs, InfoLabel, OkButton, CancelButton})
+        Controls.AddRange({LanguageTabs, InfoLabel, OkButton, CancelDialogButton})
         FormBorderStyle = FormBorderStyle.FixedDialog
         ClientSize = New Size(400, 295)
         Text = "Language"
@@ -46,9 +46,9 @@ Partial Class LanguageDialog
     Friend WithEvents LanguageTabs As System.Windows.Forms.TabControl
     Friend WithEvents InstalledTab As System.Windows.Forms.TabPage
     Friend WithEvents OkButton As System.Windows.Forms.Button
-    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents CancelDialogButton As System.Windows.Forms.Button
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
-    Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents LanguageContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents DefaultMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LanguageList As App.LanguageListView
     Friend WithEvents LanguageColumn As System.Windows.Forms.ColumnHeader

@@ -22,8 +22,8 @@ Public NotInheritable Class LanguageDialog
         AddHandler Me.FormClosing, AddressOf UpdateDialogState
         AddHandler Me.Load, AddressOf UpdateDialogState
         AddHandler OkButton.Click, AddressOf OkButton_Click
-        AddHandler CancelButton.Click, AddressOf CloseDialog
-        AddHandler ContextMenu.Opening, AddressOf UpdateDialogState
+        AddHandler CancelDialogButton.Click, AddressOf CloseDialog
+        AddHandler LanguageContextMenu.Opening, AddressOf UpdateDialogState
         AddHandler DefaultMenuItem.Click, AddressOf DefaultMenuItem_Click
         AddHandler LanguageList.SelectedIndexChanged, AddressOf LanguageList_SelectedIndexChanged
         AddHandler LanguageList.MouseClick, AddressOf UpdateDialogState

@@ -27,7 +27,7 @@ Partial Class OptionsForm
         WhitelistCopyMenuItem = New ToolStripMenuItem("Copy")
         wlPaste = New ToolStripMenuItem("Paste")
         LayoutPanel = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 4}
-        MainMenuStrip = New MenuStrip()
+        OptionsMenuStrip = New MenuStrip()
         UpdateMenuItem = New ToolStripMenuItem("Update")
         BackupSaveMenuItem = New ToolStripMenuItem("Backup")
         mnuDesign = New ToolStripMenuItem("Design")
@@ -145,7 +145,7 @@ Partial Class OptionsForm
         WhitelistSaveButton = New Button With {.Text = "Save", .Dock = DockStyle.Bottom, .Enabled = False}
 
         WhitelistContextMenu.Items.AddRange({WhitelistCopyMenuItem, wlPaste})
-        MainMenuStrip.Items.AddRange({UpdateMenuItem, BackupSaveMenuItem, mnuDesign, InputMenuItem, MiscMenuItem, mnuUserList, WhitelistMenuItem})
+        OptionsMenuStrip.Items.AddRange({UpdateMenuItem, BackupSaveMenuItem, mnuDesign, InputMenuItem, MiscMenuItem, mnuUserList, WhitelistMenuItem})
         SplitButton.DropDownItems.AddRange({ExportMenuItem, ImportMenu})
         MainToolStrip.Items.Add(SplitButton)
         Group1Box.Controls.AddRange({cbHostsDE, DeUpdateCheckBox, ReminderCheckBox, UpdateMsCheckBox})
@@ -175,14 +175,14 @@ Partial Class OptionsForm
         LayoutPanel.RowStyles.Add(New RowStyle())
         LayoutPanel.RowStyles.Add(New RowStyle(SizeType.Percent, 100))
         LayoutPanel.RowStyles.Add(New RowStyle(SizeType.Absolute, 36))
-        LayoutPanel.Controls.AddRange({MainMenuStrip, MainToolStrip, CaptionLabel, MainPanel, InfoLabel, HelpPictureBox, link,
+        LayoutPanel.Controls.AddRange({OptionsMenuStrip, MainToolStrip, CaptionLabel, MainPanel, InfoLabel, HelpPictureBox, link,
             LpcLabel, SelectButton, DefaultButton, OkButton})
-        For Each c As Control In {MainMenuStrip, MainToolStrip, CaptionLabel, MainPanel}
+        For Each c As Control In {OptionsMenuStrip, MainToolStrip, CaptionLabel, MainPanel}
             LayoutPanel.SetColumnSpan(c, 4)
         Next
         LayoutPanel.SetColumnSpan(InfoLabel, 2)
         Controls.Add(LayoutPanel)
-        MyBase.MainMenuStrip = MainMenuStrip
+        MainMenuStrip = OptionsMenuStrip
         ClientSize = New Size(620, 540)
         Text = "Options"
     End Sub
@@ -225,7 +225,7 @@ Partial Class OptionsForm
     Friend WithEvents BackupLocationButton As System.Windows.Forms.Button
     Friend WithEvents fbd1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents TipLabel As System.Windows.Forms.Label
-    Friend WithEvents MainMenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents OptionsMenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents UpdateMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BackupSaveMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDesign As System.Windows.Forms.ToolStripMenuItem

@@ -19,7 +19,7 @@ Public Class LanguageDialogTests
             Assert.Contains("Lang0,c0,a0,0", rows)
             Dim second As Integer = rows.IndexOf("Lang1,c1,a1,1")
             dialog.LanguageList.Items(second).Selected = True
-            dialog.CancelButton.PerformClick()
+            dialog.CancelDialogButton.PerformClick()
             Assert.Equal(english, getip.getip.ckText(2))
 
             dialog = New LanguageDialog()

@@ -45,7 +45,7 @@ Partial Class OptionsForm
         TipLabel = New Label With {.Text = "Rest the pointer on an option to see its help.", .Dock = DockStyle.Fill}
         HelpPictureBox = New PictureBox With {.Image = SystemIcons.Question.ToBitmap(), .SizeMode = PictureBoxSizeMode.Zoom, .Size = New Size(20, 20)}
         link = New LinkLabel With {.Text = "Update address", .AutoSize = True, .Anchor = AnchorStyles.Left}
-        LpcLabel = New Label With {.AutoSize = True, .Anchor = AnchorStyles.Left}
+        LanguageLabel = New Label With {.AutoSize = True, .Anchor = AnchorStyles.Left}
         SelectButton = New Button With {.Text = "Select..."}
         DefaultButton = New Button With {.Text = "Default"}
         OkButton = New Button With {.Text = "OK"}
@@ -59,12 +59,12 @@ Partial Class OptionsForm
         Group2Box = New GroupBox With {.Text = "DE list", .Dock = T, .Height = 72}
         DeUpdate2CheckBox = New CheckBox With {.Text = "Check for updates of the DE list", .Dock = T}
         HostsDe2CheckBox = New CheckBox With {.Text = "Use the DE hosts list", .Dock = T}
-        gb3 = New GroupBox With {.Text = "Network", .Dock = T, .Height = 48}
+        Group3Box = New GroupBox With {.Text = "Network", .Dock = T, .Height = 48}
         cbVPN = New CheckBox With {.Text = "I connect through a VPN", .Dock = T}
         ServerLabel = New Label With {.Text = "Update address:", .Dock = T}
         tbUpdateAddy = New TextBox With {.Dock = T}
         SetAddressButton = New Button With {.Text = "Set", .Dock = T, .Enabled = False}
-        XtButton = New Button With {.Text = "Saved address", .Dock = T}
+        SavedAddressButton = New Button With {.Text = "Saved address", .Dock = T}
 
         BackupPanel = New Panel()
         BackupStartupCheckBox = New CheckBox With {.Text = "Back up the hosts file at start", .Dock = T}
@@ -74,9 +74,9 @@ Partial Class OptionsForm
         Label1 = New Label With {.Text = "Backup folder:", .Dock = T}
         BackupLocationTextBox = New TextBox With {.Dock = T}
         BackupLocationButton = New Button With {.Text = "...", .Dock = T}
-        lbld = New Label With {.Text = "Keep backups for", .Dock = T}
+        KeepLabel = New Label With {.Text = "Keep backups for", .Dock = T}
         BackupDaysTextBox = New TextBox With {.Dock = T}
-        lble = New Label With {.Text = "days", .Dock = T}
+        DaysLabel = New Label With {.Text = "days", .Dock = T}
         BackOkButton = New Button With {.Text = "OK", .Dock = T, .Enabled = False}
 
         DesignPanel = New Panel()
@@ -88,8 +88,8 @@ Partial Class OptionsForm
         BcButton = New Button With {.Text = "Background colour", .Bounds = New Rectangle(8, 76, 140, 23)}
         BcLabel = New Label With {.BorderStyle = BorderStyle.FixedSingle, .Bounds = New Rectangle(156, 80, 40, 16)}
         ScButton = New Button With {.Text = "Standard colours", .Bounds = New Rectangle(8, 104, 140, 23)}
-        QccComboBox = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(156, 105)}
-        QccComboBox.Items.AddRange({"Green", "Blue", "Red", "Gray", "Purple", "Orange"})
+        CommentColorComboBox = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(156, 105)}
+        CommentColorComboBox.Items.AddRange({"Green", "Blue", "Red", "Gray", "Purple", "Orange"})
         Label3 = New Label With {.Text = "Preview:", .Dock = T}
         PreviewRichTextBox = New RichTextBox With {.Dock = T, .Height = 60}
         Label4 = New Label With {.Text = "Font:", .Dock = T}
@@ -131,7 +131,7 @@ Partial Class OptionsForm
         Caption1Label = New Label With {.Text = "Folder of your host lists:", .Dock = T}
         UserListLocationTextBox = New TextBox With {.Dock = T}
         UserListLocationButton = New Button With {.Text = "...", .Dock = T}
-        vf = New Label With {.Text = "Lists:", .Dock = T}
+        ListsLabel = New Label With {.Text = "Lists:", .Dock = T}
         UserListBox = New ListBox With {.Dock = DockStyle.Fill}
         OpenButton = New Button With {.Text = "Open", .Dock = DockStyle.Bottom}
         DeleteSelectedButton = New Button With {.Text = "Delete", .Dock = DockStyle.Bottom}
@@ -140,8 +140,8 @@ Partial Class OptionsForm
 
         WhitelistPanel = New Panel()
         WhitelistRichTextBox = New RichTextBox With {.Dock = DockStyle.Fill}
-        tbAC = New TextBox With {.Dock = DockStyle.Bottom}
-        AcButton = New Button With {.Text = "Add", .Dock = DockStyle.Bottom}
+        WhitelistHostTextBox = New TextBox With {.Dock = DockStyle.Bottom}
+        WhitelistAddButton = New Button With {.Text = "Add", .Dock = DockStyle.Bottom}
         WhitelistSaveButton = New Button With {.Text = "Save", .Dock = DockStyle.Bottom, .Enabled = False}
 
         WhitelistContextMenu.Items.AddRange({WhitelistCopyMenuItem, wlPaste})
@@ -150,19 +150,19 @@ Partial Class OptionsForm
         MainToolStrip.Items.Add(SplitButton)
         Group1Box.Controls.AddRange({cbHostsDE, DeUpdateCheckBox, ReminderCheckBox, UpdateMsCheckBox})
         Group2Box.Controls.AddRange({HostsDe2CheckBox, DeUpdate2CheckBox})
-        gb3.Controls.Add(cbVPN)
-        UpdatePanel.Controls.AddRange({XtButton, SetAddressButton, tbUpdateAddy, ServerLabel, gb3, Group2Box, Group1Box})
-        BackupPanel.Controls.AddRange({BackOkButton, lble, BackupDaysTextBox, lbld, BackupLocationButton, BackupLocationTextBox, Label1,
+        Group3Box.Controls.Add(cbVPN)
+        UpdatePanel.Controls.AddRange({SavedAddressButton, SetAddressButton, tbUpdateAddy, ServerLabel, Group3Box, Group2Box, Group1Box})
+        BackupPanel.Controls.AddRange({BackOkButton, DaysLabel, BackupDaysTextBox, KeepLabel, BackupLocationButton, BackupLocationTextBox, Label1,
             BackupReplaceCheckBox, BackupShowSavedCheckBox, BackupOnSaveCheckBox, BackupStartupCheckBox})
-        ColorGroupBox.Controls.AddRange({CcButton, CcLabel, FcButton, lblFC, BcButton, BcLabel, ScButton, QccComboBox})
+        ColorGroupBox.Controls.AddRange({CcButton, CcLabel, FcButton, lblFC, BcButton, BcLabel, ScButton, CommentColorComboBox})
         DesignPanel.Controls.AddRange({UrlCheckBox, InfoPanelCheckBox, IconsCheckBox, LargeFontCheckBox, FontSizeComboBox, FontComboBox, Label4,
             PreviewRichTextBox, Label3, ColorGroupBox})
         InputPanel.Controls.AddRange({AutoSaveCheckBox, cbPrompt, WarnDisabledCheckBox, CsCheckBox, KeysCheckBox, AutoBlockCheckBox,
             SearchMessageCheckBox, AutoMenuCheckBox, cbCopy, SortCheckBox, JumpToCheckBox, DnsCheckBox, cbAuto0, Auto127CheckBox})
         MiscPanel.Controls.AddRange({btnKK, btnLCK, OptionCheckBox, cbOwnBrowser, EnableDnsCheckBox, ReadOnlyCheckBox, ZoomCheckBox, MaxCheckBox})
         UserListsPanel.Controls.AddRange({UserListBox, OpenButton, DeleteSelectedButton, DirectoryButton, ImportButton,
-            vf, UserListLocationButton, UserListLocationTextBox, Caption1Label})
-        WhitelistPanel.Controls.AddRange({WhitelistRichTextBox, tbAC, AcButton, WhitelistSaveButton})
+            ListsLabel, UserListLocationButton, UserListLocationTextBox, Caption1Label})
+        WhitelistPanel.Controls.AddRange({WhitelistRichTextBox, WhitelistHostTextBox, WhitelistAddButton, WhitelistSaveButton})
         MainPanel.Controls.AddRange({UpdatePanel, BackupPanel, DesignPanel, InputPanel, MiscPanel, UserListsPanel, WhitelistPanel})
         For Each p As Control In MainPanel.Controls
             p.Dock = DockStyle.Fill
@@ -176,7 +176,7 @@ Partial Class OptionsForm
         LayoutPanel.RowStyles.Add(New RowStyle(SizeType.Percent, 100))
         LayoutPanel.RowStyles.Add(New RowStyle(SizeType.Absolute, 36))
         LayoutPanel.Controls.AddRange({OptionsMenuStrip, MainToolStrip, CaptionLabel, MainPanel, InfoLabel, HelpPictureBox, link,
-            LpcLabel, SelectButton, DefaultButton, OkButton})
+            LanguageLabel, SelectButton, DefaultButton, OkButton})
         For Each c As Control In {OptionsMenuStrip, MainToolStrip, CaptionLabel, MainPanel}
             LayoutPanel.SetColumnSpan(c, 4)
         Next
@@ -187,9 +187,9 @@ Partial Class OptionsForm
         Text = "Options"
     End Sub
 
-    Friend WithEvents LpcLabel As System.Windows.Forms.Label
+    Friend WithEvents LanguageLabel As System.Windows.Forms.Label
     Friend WithEvents SelectButton As System.Windows.Forms.Button
-    Friend WithEvents QccComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents CommentColorComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents DefaultButton As System.Windows.Forms.Button
     Friend WithEvents OkButton As System.Windows.Forms.Button
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
@@ -241,8 +241,8 @@ Partial Class OptionsForm
     Friend WithEvents SetAddressButton As System.Windows.Forms.Button
     Friend WithEvents JumpToCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents LargeFontCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents lbld As System.Windows.Forms.Label
-    Friend WithEvents lble As System.Windows.Forms.Label
+    Friend WithEvents KeepLabel As System.Windows.Forms.Label
+    Friend WithEvents DaysLabel As System.Windows.Forms.Label
     Friend WithEvents BackupDaysTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SortCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents mnuUserList As System.Windows.Forms.ToolStripMenuItem
@@ -250,7 +250,7 @@ Partial Class OptionsForm
     Friend WithEvents UserListLocationButton As System.Windows.Forms.Button
     Friend WithEvents Caption1Label As System.Windows.Forms.Label
     Friend WithEvents UserListLocationTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents vf As System.Windows.Forms.Label
+    Friend WithEvents ListsLabel As System.Windows.Forms.Label
     Friend WithEvents UserListsOpenDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents UserListBox As System.Windows.Forms.ListBox
     Friend WithEvents DeleteSelectedButton As System.Windows.Forms.Button
@@ -286,11 +286,11 @@ Partial Class OptionsForm
     Friend WithEvents cbVPN As System.Windows.Forms.CheckBox
     Friend WithEvents Group2Box As System.Windows.Forms.GroupBox
     Friend WithEvents Group1Box As System.Windows.Forms.GroupBox
-    Friend WithEvents gb3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Group3Box As System.Windows.Forms.GroupBox
     Friend WithEvents DeUpdate2CheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents HostsDe2CheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents CsCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents XtButton As System.Windows.Forms.Button
+    Friend WithEvents SavedAddressButton As System.Windows.Forms.Button
     Friend WithEvents MainToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents SplitButton As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -298,7 +298,7 @@ Partial Class OptionsForm
     Friend WithEvents MainPanel As System.Windows.Forms.Panel
     Friend WithEvents HelpPictureBox As System.Windows.Forms.PictureBox
     Friend WithEvents KeysCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents tbAC As System.Windows.Forms.TextBox
-    Friend WithEvents AcButton As System.Windows.Forms.Button
+    Friend WithEvents WhitelistHostTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents WhitelistAddButton As System.Windows.Forms.Button
     Friend WithEvents BackOkButton As System.Windows.Forms.Button
 End Class

@@ -53,8 +53,8 @@ Public NotInheritable Class OptionsForm
         ' SelectionChangeCommitted is raised only by a user's choice, while SelectedIndexChanged
         ' is also raised when code sets SelectedIndex. A user's choice runs both handlers, but a
         ' change made in code runs only the second.
-        AddHandler QccComboBox.SelectionChangeCommitted, AddressOf QccComboBox_SelectionChangeCommitted
-        AddHandler QccComboBox.SelectedIndexChanged, AddressOf QccComboBox_SelectedIndexChanged
+        AddHandler CommentColorComboBox.SelectionChangeCommitted, AddressOf CommentColorComboBox_SelectionChangeCommitted
+        AddHandler CommentColorComboBox.SelectedIndexChanged, AddressOf CommentColorComboBox_SelectedIndexChanged
         ' Most controls pair a MouseHover handler of their own with the shared Control_MouseLeave.
         ' MouseHover fires only after the pointer has rested for the system hover time, not on
         ' entry.
@@ -192,8 +192,8 @@ Public NotInheritable Class OptionsForm
         AddHandler WhitelistMenuItem.Click, AddressOf WhitelistMenuItem_Click
         AddHandler WhitelistPanel.MouseMove, AddressOf Panel_MouseMove
         AddHandler WhitelistSaveButton.Click, AddressOf WhitelistSaveButton_Click
-        ' TextBox_MouseUp serves both this RichTextBox and tbAC, which is a TextBox. The only type
-        ' the two senders share is TextBoxBase.
+        ' TextBox_MouseUp serves both this RichTextBox and WhitelistHostTextBox, which is a TextBox.
+        ' The only type the two senders share is TextBoxBase.
         AddHandler WhitelistRichTextBox.MouseUp, AddressOf TextBox_MouseUp
         AddHandler WhitelistRichTextBox.MouseHover, AddressOf WhitelistRichTextBox_MouseHover
         AddHandler WhitelistRichTextBox.KeyUp, AddressOf WhitelistRichTextBox_KeyUp
@@ -247,9 +247,9 @@ Public NotInheritable Class OptionsForm
         AddHandler CsCheckBox.MouseLeave, AddressOf Control_MouseLeave
         AddHandler CsCheckBox.MouseHover, AddressOf CsCheckBox_MouseHover
         AddHandler CsCheckBox.CheckedChanged, AddressOf CsCheckBox_CheckedChanged
-        AddHandler XtButton.MouseHover, AddressOf XtButton_MouseHover
-        AddHandler XtButton.Click, AddressOf XtButton_Click
-        AddHandler XtButton.MouseLeave, AddressOf Control_MouseLeave
+        AddHandler SavedAddressButton.MouseHover, AddressOf SavedAddressButton_MouseHover
+        AddHandler SavedAddressButton.Click, AddressOf SavedAddressButton_Click
+        AddHandler SavedAddressButton.MouseLeave, AddressOf Control_MouseLeave
         AddHandler ExportMenuItem.Click, AddressOf ExportMenuItem_Click
         AddHandler ImportMenu.Click, AddressOf ImportMenu_Click
         ' MouseEnter fires as soon as the pointer enters. The MouseHover used elsewhere waits for
@@ -262,11 +262,11 @@ Public NotInheritable Class OptionsForm
         AddHandler KeysCheckBox.CheckedChanged, AddressOf KeysCheckBox_CheckedChanged
         ' KeyDown runs before the key's character reaches the text, so its handler can still
         ' suppress the key through e.Handled or e.SuppressKeyPress.
-        AddHandler tbAC.KeyDown, AddressOf tbAC_KeyDown
-        AddHandler tbAC.MouseUp, AddressOf TextBox_MouseUp
-        AddHandler AcButton.Click, AddressOf AcButton_Click
-        AddHandler AcButton.MouseHover, AddressOf AcButton_MouseHover
-        AddHandler AcButton.MouseLeave, AddressOf Control_MouseLeave
+        AddHandler WhitelistHostTextBox.KeyDown, AddressOf WhitelistHostTextBox_KeyDown
+        AddHandler WhitelistHostTextBox.MouseUp, AddressOf TextBox_MouseUp
+        AddHandler WhitelistAddButton.Click, AddressOf WhitelistAddButton_Click
+        AddHandler WhitelistAddButton.MouseHover, AddressOf WhitelistAddButton_MouseHover
+        AddHandler WhitelistAddButton.MouseLeave, AddressOf Control_MouseLeave
         AddHandler BackOkButton.Click, AddressOf BackOkButton_Click
     End Sub
 
@@ -333,7 +333,7 @@ Public NotInheritable Class OptionsForm
         SetColour(lblFC, "Fore", Setting("Fore", standard(1)))
         SetColour(BcLabel, "Back", Setting("Back", standard(2)))
         FillUserList()
-        LpcLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
+        LanguageLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
     End Sub
 
     Private Sub OptionsForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
@@ -344,7 +344,7 @@ Public NotInheritable Class OptionsForm
         Using dialog As New LanguageDialog()
             dialog.ShowDialog(Me)
         End Using
-        LpcLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
+        LanguageLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -427,7 +427,7 @@ Public NotInheritable Class OptionsForm
         SetAddressButton.Enabled = False
     End Sub
 
-    Private Sub XtButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SavedAddressButton_Click(ByVal sender As Object, ByVal e As EventArgs)
         tbUpdateAddy.Text = Setting("Address", "")
     End Sub
 
@@ -489,12 +489,12 @@ Public NotInheritable Class OptionsForm
         SetColour(BcLabel, "Back", standard(2))
     End Sub
 
-    Private Sub QccComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
-        Save("Comment", QccComboBox.SelectedItem)
+    Private Sub CommentColorComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
+        Save("Comment", CommentColorComboBox.SelectedItem)
     End Sub
 
-    Private Sub QccComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
-        CcLabel.BackColor = Color.FromName(QccComboBox.SelectedItem)
+    Private Sub CommentColorComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        CcLabel.BackColor = Color.FromName(CommentColorComboBox.SelectedItem)
         ShowPreview()
     End Sub
 
@@ -592,15 +592,15 @@ Public NotInheritable Class OptionsForm
         WhitelistContextMenu.Tag.Paste()
     End Sub
 
-    Private Sub AcButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If tbAC.Text = "" Then Return
-        AddLines(WhitelistRichTextBox, tbAC.Text & vbLf)
+    Private Sub WhitelistAddButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If WhitelistHostTextBox.Text = "" Then Return
+        AddLines(WhitelistRichTextBox, WhitelistHostTextBox.Text & vbLf)
         WhitelistSaveButton.Enabled = True
     End Sub
 
-    Private Sub tbAC_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub WhitelistHostTextBox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         e.SuppressKeyPress = e.KeyCode = Keys.Enter
-        If e.SuppressKeyPress Then AcButton_Click(sender, e)
+        If e.SuppressKeyPress Then WhitelistAddButton_Click(sender, e)
     End Sub
 
     Private Sub UpdateMsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -755,7 +755,7 @@ Public NotInheritable Class OptionsForm
         InfoLabel.Text = "Tell the program you use a VPN."
     End Sub
 
-    Private Sub XtButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SavedAddressButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
         InfoLabel.Text = "Put the saved address back."
     End Sub
 
@@ -919,7 +919,7 @@ Public NotInheritable Class OptionsForm
         InfoLabel.Text = "Hosts never blocked, one a line."
     End Sub
 
-    Private Sub AcButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WhitelistAddButton_MouseHover(ByVal sender As Object, ByVal e As EventArgs)
         InfoLabel.Text = "Add the host to the whitelist."
     End Sub
 

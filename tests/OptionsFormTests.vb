@@ -32,7 +32,7 @@ Public Class OptionsFormTests
         options.BackOkButton.PerformClick()
         options.mnuDesign.PerformClick()
         options.FontSizeComboBox.SelectedItem = "14"
-        Choose(options.QccComboBox, "Blue")
+        Choose(options.CommentColorComboBox, "Blue")
         options = Reopen(options)
         Assert.True(options.SortCheckBox.Checked)
         Assert.Equal("http://a.example", options.tbUpdateAddy.Text)
@@ -65,7 +65,7 @@ Public Class OptionsFormTests
     Public Sub StandardColoursComeBack()
         Dim options As OptionsForm = Open()
         options.mnuDesign.PerformClick()
-        Choose(options.QccComboBox, "Red")
+        Choose(options.CommentColorComboBox, "Red")
         options.ScButton.PerformClick()
         options = Reopen(options)
         Assert.Equal({Drawing.Color.Green, Drawing.Color.Black, Drawing.Color.White}, {options.CcLabel.BackColor, options.lblFC.BackColor, options.BcLabel.BackColor})
@@ -100,14 +100,14 @@ Public Class OptionsFormTests
     Public Sub WhitelistGetsHostsAndIsSaved()
         Dim options As OptionsForm = Open()
         options.WhitelistMenuItem.PerformClick()
-        options.AcButton.PerformClick()
+        options.WhitelistAddButton.PerformClick()
         Assert.False(options.WhitelistSaveButton.Enabled)
-        options.tbAC.Text = "good.example"
-        options.AcButton.PerformClick()
+        options.WhitelistHostTextBox.Text = "good.example"
+        options.WhitelistAddButton.PerformClick()
         options.WhitelistSaveButton.PerformClick()
         Assert.False(options.WhitelistSaveButton.Enabled)
-        options.tbAC.Text = "also.example"
-        options.AcButton.PerformClick()
+        options.WhitelistHostTextBox.Text = "also.example"
+        options.WhitelistAddButton.PerformClick()
         Assert.Equal("good.example" & vbLf & "also.example" & vbLf, Reopen(options).WhitelistRichTextBox.Text)
     End Sub
 

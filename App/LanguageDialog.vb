@@ -36,17 +36,17 @@ Public NotInheritable Class LanguageDialog
             For Each folder As String In {dirCC.FullName, sUserDatDir}
                 If Not Directory.Exists(folder) Then Continue For
                 For Each file As String In Directory.GetFiles(folder)
-                    LanguageList.Items.Add(New ListViewItem({u.amr(file, "Language", ""), u.amr(file, "Code", ""), u.amr(file, "Author", ""), u.amr(file, "Version", "")}))
+                    LanguageList.Items.Add(New ListViewItem({KeyValueFile.Read(file, "Language", ""), KeyValueFile.Read(file, "Code", ""), KeyValueFile.Read(file, "Author", ""), KeyValueFile.Read(file, "Version", "")}))
                     arrSource.Add(file)
                 Next
             Next
         End If
         OkButton.Enabled = LanguageList.SelectedIndices.Count > 0
-        DefaultMenuItem.Enabled = u.amr(StringTable.eg(1203), sLang, Nothing) IsNot Nothing
+        DefaultMenuItem.Enabled = KeyValueFile.Read(StringTable.eg(1203), sLang, Nothing) IsNot Nothing
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        u.amw(StringTable.eg(1203), sLang, arrSource(LanguageList.SelectedIndices(0)))
+        KeyValueFile.Write(StringTable.eg(1203), sLang, arrSource(LanguageList.SelectedIndices(0)))
         Close()
     End Sub
 
@@ -55,7 +55,7 @@ Public NotInheritable Class LanguageDialog
     End Sub
 
     Private Sub DefaultMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
-        u.amw(StringTable.eg(1203), sLang, Nothing)
+        KeyValueFile.Write(StringTable.eg(1203), sLang, Nothing)
     End Sub
 
     Private Sub LanguageList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)

@@ -11,7 +11,7 @@ Public NotInheritable Class OptionsForm
     ''' Instance initializers run in declaration order before the constructor body. These settings
     ''' are therefore read once per form, before InitializeComponent creates any control.
     ''' </summary>
-    Public ReadOnly ConfigPath As String = u.amr(settingsFile, StringTable.eg(20477), StringTable.eg(3801))
+    Public ReadOnly ConfigPath As String = KeyValueFile.Read(settingsFile, StringTable.eg(20477), StringTable.eg(3801))
     ''' <summary>
     ''' Being Shared, this is computed once for the whole application on first use of the class.
     ''' String.Concat puts no separator between the startup path and the table entry.
@@ -21,8 +21,8 @@ Public NotInheritable Class OptionsForm
     ''' CInt throws InvalidCastException when the stored text is not a number, which aborts creating
     ''' the form. Fractional text is rounded to even, so 2.5 becomes 2.
     ''' </summary>
-    Public ReadOnly ConfigVersion As Integer = CInt(u.amr(settingsFile, StringTable.eg(20486), StringTable.eg(12800)))
-    Private storedValue As String = u.amr(settingsFile, StringTable.eg(20527), StringTable.eg(510))
+    Public ReadOnly ConfigVersion As Integer = CInt(KeyValueFile.Read(settingsFile, StringTable.eg(20486), StringTable.eg(12800)))
+    Private storedValue As String = KeyValueFile.Read(settingsFile, StringTable.eg(20527), StringTable.eg(510))
     Private installedFonts As Drawing.Text.InstalledFontCollection
     Private firstIndex As Integer = 0
     Private secondIndex As Integer = 0
@@ -280,11 +280,11 @@ Public NotInheritable Class OptionsForm
         "Whitelist: hosts never blocked, one a line."}
 
     Private Function Setting(ByVal key As String, ByVal def As String) As String
-        Return u.amr(settingsFile, key, def)
+        Return KeyValueFile.Read(settingsFile, key, def)
     End Function
 
     Private Sub Save(ByVal key As String, ByVal value As String)
-        u.amw(settingsFile, key, value)
+        KeyValueFile.Write(settingsFile, key, value)
     End Sub
 
     Private Sub SaveCheck(ByVal box As Object)
@@ -333,7 +333,7 @@ Public NotInheritable Class OptionsForm
         SetColour(lblFC, "Fore", Setting("Fore", standard(1)))
         SetColour(BcLabel, "Back", Setting("Back", standard(2)))
         FillUserList()
-        LanguageLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
+        LanguageLabel.Text = KeyValueFile.Read(Setting(StringTable.eg(1504), Nothing), "Language", "English")
     End Sub
 
     Private Sub OptionsForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
@@ -344,7 +344,7 @@ Public NotInheritable Class OptionsForm
         Using dialog As New LanguageDialog()
             dialog.ShowDialog(Me)
         End Using
-        LanguageLabel.Text = u.amr(Setting(StringTable.eg(1504), Nothing), "Language", "English")
+        LanguageLabel.Text = KeyValueFile.Read(Setting(StringTable.eg(1504), Nothing), "Language", "English")
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)

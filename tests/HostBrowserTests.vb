@@ -36,7 +36,7 @@ Public Class HostBrowserTests
         Assert.Contains("no.such.host.invalid", message)
         Assert.DoesNotContain(HostsCK.en.read("gipAddyBlocked"), message)
         File.WriteAllText("lang", "gipValid=" & message.Substring(0, 8))
-        u.amw(StringTable.eg(1203), StringTable.eg(1504), Path.GetFullPath("lang"))
+        KeyValueFile.Write(StringTable.eg(1203), StringTable.eg(1504), Path.GetFullPath("lang"))
         browser.GetIpButton.PerformClick()
         Assert.StartsWith(message, browser.ResultBox.Text)
         Assert.EndsWith(HostsCK.en.read("gipAddyBlocked"), browser.ResultBox.Text)
@@ -49,7 +49,7 @@ Public Class HostBrowserTests
         Assert.Null(getip.getip.ckText(9))
         Dim english As String = getip.getip.ckText(6)
         File.WriteAllText("lang", "gipSuccess=Gespeichert")
-        u.amw(StringTable.eg(1203), StringTable.eg(1504), Path.GetFullPath("lang"))
+        KeyValueFile.Write(StringTable.eg(1203), StringTable.eg(1504), Path.GetFullPath("lang"))
         Assert.Equal("Gespeichert", getip.getip.ckText(2))
         Assert.Equal(english, getip.getip.ckText(6))
     End Sub

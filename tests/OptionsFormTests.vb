@@ -85,7 +85,7 @@ Public Class OptionsFormTests
     Public Sub UserListGoesToEditorAndIsDeleted()
         File.WriteAllText("mine.txt", "0.0.0.0 ads.example" & vbLf)
         ' As the folder picker saves it.
-        u.amw(StringTable.eg(1203), "Lists", Folder)
+        KeyValueFile.Write(StringTable.eg(1203), "Lists", Folder)
         Dim options As OptionsForm = Open("127.0.0.1 localhost")
         options.mnuUserList.PerformClick()
         options.UserListBox.SelectedItem = "mine.txt"

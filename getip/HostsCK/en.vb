@@ -5,8 +5,8 @@ Namespace HostsCK
 Public Class en
 
     Public Shared Function read(ByVal key As String) As String
-        Dim language As String = u.amr(StringTable.eg(1203), StringTable.eg(1504), Nothing)
-        Return u.amr(language, key, My.Resources.ResourceManager.GetString(key, My.Resources.Culture))
+        Dim language As String = KeyValueFile.Read(StringTable.eg(1203), StringTable.eg(1504), Nothing)
+        Return KeyValueFile.Read(language, key, My.Resources.ResourceManager.GetString(key, My.Resources.Culture))
     End Function
 
 End Class
